@@ -81,7 +81,7 @@ Public Class frmGenryoList
                 If kagakuName.Length = 0 Then
                     kagakuName = " "
                 End If
-                objSprCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(RALNONO.Common.SpreadParts.clsSpreadColumn.KindType.NORMAL_NUM, kagakuName, "成分値 (%)", True, 6, 2)
+                objSprCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(RALNONO.Common.SpreadParts.clsSpreadColumn.cellType.typeNumber, kagakuName, "成分値 (%)", True, 6, 2)
                 objSprCol.subSetNumberPorpaty(2, 0, 99999)
                 .subSetColumn(objSprCol)
 

@@ -123,15 +123,15 @@ Public Class frmHaigoList
             '------------------------------------------------------------
             '   ヘッダー
             '------------------------------------------------------------
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.[Date], "配合計算日", "", False, 18, clsSpreadEnum.Alignment.Center)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeDateTime, "配合計算日", "", False, 18, clsSpreadColumn.cellAliment.AlimentCenter)
             objCol.subSetDateFormat("yyyy/MM/dd")
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "ロットNo", "", False, 16, clsSpreadEnum.Alignment.Left)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "ロットNo", "", False, 16, clsSpreadColumn.cellAliment.AlimentLeft)
             objCol.subSetTextPropaty(15, False, "")
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Comb, "製品", "", False, 25, clsSpreadEnum.Alignment.Left)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeComboBox, "製品", "", False, 25, clsSpreadColumn.cellAliment.AlimentLeft)
             ' Product choices come from M製品 and are ordered by product code.
             strSql = "SELECT [製品コード] AS [ｺｰﾄﾞ], [製品名] AS [名称] FROM [M製品] ORDER BY [製品コード]"
             arlData = objSystem.db.funcGetCombData(strSql)
@@ -172,28 +172,28 @@ Public Class frmHaigoList
             '------------------------------------------------------------
             '   ヘッダー
             '------------------------------------------------------------
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Bool, "在庫反映", "", False, 7, clsSpreadEnum.Alignment.Center)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeCheckBox, "在庫反映", "", False, 7, clsSpreadColumn.cellAliment.AlimentCenter)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "配合計算日時", "", True, 14, clsSpreadEnum.Alignment.Center)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "配合計算日時", "", True, 14, clsSpreadColumn.cellAliment.AlimentCenter)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "ロットNo", "", True, 15, clsSpreadEnum.Alignment.Left)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "ロットNo", "", True, 15, clsSpreadColumn.cellAliment.AlimentLeft)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "製品名", "", True, 32, clsSpreadEnum.Alignment.Left)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "製品名", "", True, 32, clsSpreadColumn.cellAliment.AlimentLeft)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Int, "生産重量", "", True, 8, clsSpreadEnum.Alignment.Right)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeNumber, "生産重量", "", True, 8, clsSpreadColumn.cellAliment.AlimentRight)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Int, "配合重量", "", True, 8, clsSpreadEnum.Alignment.Right)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeNumber, "配合重量", "", True, 8, clsSpreadColumn.cellAliment.AlimentRight)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "分析値登録", "", True, 14, clsSpreadEnum.Alignment.Center)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "分析値登録", "", True, 14, clsSpreadColumn.cellAliment.AlimentCenter)
             .subSetColumn(objCol)
 
-            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadEnum.DataType.Str, "補正計算日時", "", True, 14, clsSpreadEnum.Alignment.Center)
+            objCol = New RALNONO.Common.SpreadParts.clsSpreadColumn(clsSpreadColumn.cellType.typeText, "補正計算日時", "", True, 14, clsSpreadColumn.cellAliment.AlimentCenter)
             .subSetColumn(objCol)
 
             ' The second argument is CONST_MAX_LIST, the same cap used by TOP in subSpListData.

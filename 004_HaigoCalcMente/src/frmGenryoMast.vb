@@ -214,7 +214,7 @@ Public Class frmGenryoMast
             Me.objSpList.subSetRows(0)
         End If
 
-        Me.objSpList.subCleatTag(clsSpreadControl.Tag.DATANO)
+        Me.objSpList.subCleatTag(clsSpreadControl.Tag.normal)
         spList.ResumeLayout()
 
     End Sub

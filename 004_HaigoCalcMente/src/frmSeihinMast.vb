@@ -54,7 +54,7 @@ Public Class frmSeihinMast
         objLog.logControl(Me, "フォームを開きました")
 
         ' コントロールのデフォルト値を設定する
-        objForm = New clsForm(SIU.INF, objSystem, Me)
+        objForm = New clsForm(1, objSystem, Me)
 
         ' スプレッドの初期化
         subInitSpList()
@@ -85,26 +85,26 @@ Public Class frmSeihinMast
         objSpList = New clsSpreadControl
         With objSpList
             '列情報を設定する
-            objColumn = New clsSpreadColumn(SOC.STR, "製品ｺｰﾄﾞ", "", True, 10, 1)
+            objColumn = New clsSpreadColumn(clsSpreadColumn.cellType.typeText, "製品ｺｰﾄﾞ", "", True, 10, 1)
             objColumn.colCharset = FarPoint.Win.Spread.CellType.CharacterSet.Numeric
             objColumn.colFont = f
             ' Product code is limited to 4 numeric characters.
             objColumn.colMaxLength = 4
             .subSetColumn(objColumn)
 
-            objColumn = New clsSpreadColumn(SOC.STR, "製品名", "", True, 30, 0)
+            objColumn = New clsSpreadColumn(clsSpreadColumn.cellType.typeText, "製品名", "", True, 30, 0)
             objColumn.colFont = f
             objColumn.colMaxLength = 64
             .subSetColumn(objColumn)
 
-            objColumn = New clsSpreadColumn(SOC.Dbl, "製品重量", "", True, 10, 2)
+            objColumn = New clsSpreadColumn(clsSpreadColumn.cellType.typeNumber, "製品重量", "", True, 10, 2)
             objColumn.colFont = f
             ' Weight is entered within 99 to 999999.
             objColumn.colMaxValue = 999999
             objColumn.colMinValue = 99
             .subSetColumn(objColumn)
 
-            objColumn = New clsSpreadColumn(SOC.STR, "備考", "", True, 49, 0)
+            objColumn = New clsSpreadColumn(clsSpreadColumn.cellType.typeText, "備考", "", True, 49, 0)
             objColumn.colFont = f
             objColumn.colMaxLength = 200
             .subSetColumn(objColumn)
@@ -124,9 +124,9 @@ Public Class frmSeihinMast
     Private Sub subQuery()
         Dim strWhere As String = ""
 
-        objForm.subSetMousePointer(SIU.WAIT)
+        objForm.subSetMousePointer(1)
         subSpListData(strWhere)
-        objForm.subSetMousePointer(SIU.NORMAL)
+        objForm.subSetMousePointer(0)
     End Sub
 
     '一覧表示
@@ -188,9 +188,9 @@ Public Class frmSeihinMast
         strFileName = objSystem.funcGetExcelFile()
 
         'EXCELに保存する
-        objForm.subSetMousePointer(SIU.WAIT)
+        objForm.subSetMousePointer(1)
         objSpList.subSaveExcel(strFileName)
-        objForm.subSetMousePointer(SIU.NORMAL)
+        objForm.subSetMousePointer(0)
     End Sub
     Private Sub cmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNew.Click
         objLog.logControl(cmdNew, "追加")
@@ -233,7 +233,7 @@ Public Class frmSeihinMast
 
         ' Must run before subQuery, because it reads the code from row intRow, which will hold a
         ' different product once the list is reloaded.
-        subUpdateLog(SDC.Del, spList.ActiveSheet.Cells(intRow, 0).Text)
+        subUpdateLog(clsSpreadControl.Tag.delete, spList.ActiveSheet.Cells(intRow, 0).Text)
 
         subQuery()
     End Sub

@@ -122,7 +122,7 @@ Public Class frmWorkerMast
             Call .subMakeSpread(spList)
             Call .subSetSpread(Me)
             Call .subSetFrozenColumn(2)                 '左側２列固定
-            Call .subSetSelectction(clsSpreadControl.TYPE_SELECT.SELECT_ROW)
+            Call .subSetSelectction(clsSpreadControl.selection.rowSelection)
             Call .subSetAutoSort(True)
         End With
 
@@ -177,7 +177,7 @@ Public Class frmWorkerMast
         '
         '   スプレッド処理
         '
-        Call objSpList.subCleatTag(clsSpreadControl.Tag.NONE)
+        Call objSpList.subCleatTag(clsSpreadControl.Tag.normal)
         spList.ResumeLayout()
     End Sub
     '
