@@ -141,7 +141,7 @@ Public Class clsLog
     ' ------------------------------------------
     Private Sub subChangeLogFile()
         ' The oldest slot is deleted first so the move from N-1 to N has a free target.
-        Dim strLogFileOld As String = funcGetOldLogFileName(intMaxLogs)
+        Dim strLogFileOld As String = funcGetOldLogFileName(Math.Max(intMaxLogs, 1))
         Dim strFileA As String = ""
         Dim strFileB As String = ""
 
@@ -156,8 +156,8 @@ Public Class clsLog
         '
         strFileB = ""
         strFileA = ""
-        ' Runs from highest to lowest so each target is already free. Afterwards strFileA is slot
-        ' 1; with intMaxLogs below 2 the loop never runs and strFileA stays empty.
+        ' Runs from highest to lowest so each target is already free; slot 1 is free afterwards,
+        ' also when intMaxLogs is below 2 and the loop never runs.
         For seq As Integer = intMaxLogs - 1 To 1 Step -1
             strFileB = funcGetOldLogFileName(seq + 1)
             strFileA = funcGetOldLogFileName(seq)
@@ -169,7 +169,7 @@ Public Class clsLog
         '
         ' 現在のログファイルの移動
         '
-        File.Move(strLogFile, strFileA)
+        File.Move(strLogFile, funcGetOldLogFileName(1))
     End Sub
 
     Public Sub LogOut(ByVal strMessage As String, ByVal ParamArray args() As Object)

@@ -1,0 +1,47 @@
+Imports System.Windows.Forms
+Imports RALNONO.Common.Sys
+
+' clsLog joins its paths with "\"; run with MONO_IOMAP=all so they land in the temp folder.
+Public Class LogTests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+    End Sub
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub WritesLinesAndKeepsListAtMaxPlusOne()
+        Dim log As New clsLog(dir, "App")
+        Dim lb As New ListBox()
+        log.subSetListBox(lb, 2)
+        For i = 1 To 4
+            log.LogOut("line", i)
+        Next
+        log.ErrorOut("bad")
+        Dim lines = File.ReadAllLines(dir & "\App.Log")
+        Assert.Equal(5, lines.Length)
+        Assert.Matches("^ \d\d/\d\d \d\d:\d\d:\d\d line 1$", lines(0))
+        Assert.StartsWith("*", lines(4))
+        Assert.Equal(3, lb.Items.Count)
+        Assert.EndsWith("line 3", CStr(lb.Items(0)))
+        Assert.Equal(lines(4), CStr(lb.Items(2)))
+        Assert.Equal(2, lb.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub NewDayMovesLogToSlotOne()
+        Dim cur = dir & "\App.Log"
+        File.WriteAllText(cur, "old" & vbCrLf)
+        File.WriteAllText(dir & "\App1.Log", "older" & vbCrLf)
+        File.SetLastWriteTime(cur, Now.AddDays(-1))
+        Dim log As New clsLog(dir, "App")
+        log.LogOut("today")
+        Assert.Equal("old", File.ReadAllText(dir & "\App1.Log").Trim())
+        Assert.Equal("older", File.ReadAllText(dir & "\App2.Log").Trim())
+        Assert.EndsWith("today", File.ReadAllText(cur).Trim())
+        Assert.DoesNotContain("old", File.ReadAllText(cur))
+    End Sub
+End Class
