@@ -1,6 +1,6 @@
 Option Explicit On
 Imports Microsoft.VisualBasic.FileIO
-Imports System.Data.OleDb
+Imports JetOleDb
 
 ''' <summary>
 ''' Keeps one shared connection for its whole life and opens it on first use. The adapter of the
@@ -118,6 +118,35 @@ Public Class clsDb
         executeSqlCommand = True
     End Function
 
+    '■機能:SQLデータベースにリクエストを送る(リターンセット無し、パラメータ付き)
+    '■引数:command:SQL文(値は ? で示す), values:? に順に渡す値
+    '■戻値:True/False= 成功/失敗
+
+    Public Function executeSqlCommand(ByVal command As String, ByVal ParamArray values() As Object) As Boolean
+        executeSqlCommand = False
+
+        log.LogOut("executeSqlCommand:" & command)
+
+        If IsNothing(sConn) Then
+            If Not connectDatabase() Then Exit Function
+        End If
+
+        Try
+            Dim objCommand As OleDbCommand = sConn.CreateCommand
+            objCommand.CommandText = command
+            For Each value As Object In values
+                objCommand.Parameters.Add(New OleDbParameter("?", value))
+            Next
+
+            objCommand.ExecuteNonQuery()
+        Catch ex As Exception
+            log.ErrorOut("executeSqlCommand", ex.Message)
+            Exit Function
+        End Try
+
+        executeSqlCommand = True
+    End Function
+
     '■機能:SQLデータベースにリクエストを送る(DataTableを返す)
 
     '■引数:Sql: SQL文
@@ -148,6 +177,37 @@ Public Class clsDb
             getRecordset = sDataset.Tables(0)
         Catch ex As Exception
             log.ErrorOut("getRecordset", Err.Description)
+        End Try
+    End Function
+
+    '■機能:SQLデータベースにリクエストを送る(DataTableを返す、パラメータ付き)
+    '■引数:sql:SQL文(値は ? で示す), values:? に順に渡す値
+    '■戻値:Nothing：失敗
+
+    Public Function getRecordset(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        getRecordset = Nothing
+
+        log.LogOut("getRecordset:" & sql)
+
+        If IsNothing(sConn) Then
+            If Not connectDatabase() Then Exit Function
+        End If
+
+        Try
+            Dim Command As OleDbCommand = sConn.CreateCommand
+            Command.CommandText = sql
+            For Each value As Object In values
+                Command.Parameters.Add(New OleDbParameter("?", value))
+            Next
+
+            ' Like getRecordset(sql): the adapter and builder serve the next updateRecordset call.
+            sAdpter = New OleDbDataAdapter(Command)
+            sBuilder = New OleDbCommandBuilder(sAdpter)
+            sDataset = New DataSet
+            sAdpter.Fill(sDataset)
+            getRecordset = sDataset.Tables(0)
+        Catch ex As Exception
+            log.ErrorOut("getRecordset", ex.Message)
         End Try
     End Function
 
