@@ -6,4 +6,7 @@ bin=$root/003_HaigoCalc/src/bin/Debug/net48
 mkdir -p "$root/run" && cd "$root/run"
 [ -f HaigoCalc.db ] || sqlite3 HaigoCalc.db < "$bin/Schema.sql"
 export MONO_IOMAP=all LANG=ja_JP.UTF-8
-exec mono "$bin/HaigoCalc.exe" "$@"
+# Mono names other processes after their executable: a copy of the runtime named HaigoCalc lets the program find
+# a copy of itself that is already running, as on Windows.
+cp -u "$(readlink -f "$(command -v mono)")" HaigoCalc
+exec ./HaigoCalc "$bin/HaigoCalc.exe" "$@"
