@@ -1,0 +1,110 @@
+Imports RALNONO.Common.Sys
+Imports HaigoCalc
+
+' 003's blend and correction classes on a new database: components Cu (slot 0, the remainder) and Sn;
+' materials A1 (Sn 10%, yield 100, 100 yen, stock 1000) and B1 (pure Cu, yield 95, 50 yen, stock 1000);
+' product P1 (1000 kg, Sn 4..6%) made of A1 and B1.
+Public Class CalcTests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly sys As New clsSystem(False)
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        sys.db = NewDb(dir)
+        sys.log = New clsLog(dir, "Calc")
+        Sql("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(1,'Cu'),(2,'Sn')")
+        Sql("INSERT INTO M材料(材料コード,材料名,在庫量,歩留,材料単価,化学成分1,化学成分2) VALUES('A1','青銅',1000,100,100,90,10),('B1','銅',1000,95,50,100,0)")
+        Sql("INSERT INTO M製品(製品コード,製品名,生産重量,規格値2最小,規格値2最大) VALUES('P1','製品',1000,4,6)")
+        Sql("INSERT INTO M配合構成(製品コード,材料コード) VALUES('P1','A1'),('P1','B1')")
+    End Sub
+    Public Sub Dispose() Implements IDisposable.Dispose
+        sys.db.disConnectDatabase()
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Sub Sql(s As String)
+        Assert.True(sys.db.executeSqlCommand(s))
+    End Sub
+
+    ' A new blend as frmHaigoCalc builds it: the product picked, its composition as the materials.
+    Private Function NewBlend() As clsHaigoCalc
+        Dim k As New clsKagakuSeibun(sys)
+        Dim h As New clsHaigoCalc(sys, k)
+        h.objProduct = New clsProduct(sys, k, "P1")
+        h.strProductCode = "P1"
+        h.objGenryoArray = h.objProduct.funcGetHaigo()
+        h.subHaigoClear()
+        Return h
+    End Function
+
+    Private Shared Function Genryo(list As ArrayList, i As Integer) As clsGenryo
+        Return DirectCast(list(i), clsGenryo)
+    End Function
+
+    ' By hand: A + 0.95B = 1000 and 10A >= 4000; B gives a kg for 50/0.95 = 52.6 yen against A's 100, so
+    ' A stays at 400 and B = 600/0.95 = 631.6 -> 632 (real 600). Fee 40000 + 31600; Sn 4000/1000 = 4.00.
+    <Fact>
+    Public Sub LPCalcFindsCheapestBlend()
+        Dim h = NewBlend()
+        Assert.True(h.funcLPCalc())
+        Assert.Equal({400.0, 632.0}, {Genryo(h.objGenryoArray, 0).dblHaigoWeight, Genryo(h.objGenryoArray, 1).dblHaigoWeight})
+        Assert.Equal({1032.0, 1000.0, 71600.0}, {h.dblHaigoWeight, h.dblRealWeight, h.dblGenryoFee})
+        Assert.Equal({96.0, 4.0}, h.objSeibunArray.Cast(Of clsHaigoCalc.clsSeibun).Select(Function(s) s.dblValue))
+    End Sub
+
+    ' 100 + 0.95 * 100 = 195 kg can be made at most.
+    <Fact>
+    Public Sub LPCalcFailsWhenStockShort()
+        Sql("UPDATE M材料 SET 在庫量=100")
+        Dim h = NewBlend()
+        Assert.False(h.funcLPCalc())
+        Assert.Equal(0.0, Genryo(h.objGenryoArray, 0).dblHaigoWeight)
+    End Sub
+
+    ' As frmHaigoCalc's weight edit: A 300 (real 300), B 700 (real 665): Sn 3000/965 = 3.11, not 3000/1000.
+    <Fact>
+    Public Sub AverageWeightsByRealWeight()
+        Dim h = NewBlend()
+        Dim weights = {300.0, 700.0}
+        For i = 0 To 1
+            Dim g = Genryo(h.objGenryoArray, i)
+            g.dblHaigoWeight = weights(i)
+            g.dblRealWeight = Int(weights(i) * g.dblBudomari * 0.01 + 0.5)
+        Next
+        h.subCalcSumWeight()
+        h.subCalcAverage()
+        Dim v = h.objSeibunArray.Cast(Of clsHaigoCalc.clsSeibun).Select(Function(s) s.dblValue).ToArray()
+        Assert.Equal(3.11, v(1), 6)
+        Assert.Equal(96.89, v(0), 6)
+    End Sub
+
+    ' Lot L1 (real 1000 kg of P1, now with Sn target 4) analysed at Sn 3. Minimum correction: B1 only
+    ' lowers Sn, so A1 alone: (10 - 4) * A = (4 - 3) * 1000 gives A = 166.7 -> 167; Sn (3000 + 1670) / 1167 = 4.00.
+    <Fact>
+    Public Sub HoseiCalcBringsAnalysedComponentToTarget()
+        Sql("UPDATE M製品 SET 化学成分2=4")
+        Sql("INSERT INTO T配合計算(ロット番号,製品コード,配合重量,実配合重量,原料費,計算日時,登録日時) VALUES('L1','P1',1032,1000,71600,'2026/12/14 9:05:00','2026/12/14 9:05:00')")
+        Sql("INSERT INTO T配合計算詳細(ロット番号,行番号,材料コード,配合数,実際数,単価,歩留,化学成分1,化学成分2) VALUES('L1',1,'A1',400,400,100,100,90,10),('L1',2,'B1',632,600,50,95,100,0)")
+        Sql("INSERT INTO Tロット分析結果(ロット番号,配合者,化学成分1,化学成分2) VALUES('L1','山田',97,3)")
+        Dim c As New clsHoseiCalc(sys, "L1")
+        Assert.True(c.funcHoseiCalc())
+        Assert.Equal({167.0, 0.0}, {Genryo(c.objGenryoArray, 0).dblHoseiWeight, Genryo(c.objGenryoArray, 1).dblHoseiWeight})
+        Assert.Equal(4.0, c.objSeibunArray.Cast(Of clsHoseiCalc.clsSeibun)()(1).dblValue)
+        Assert.Equal(1167.0, c.dblTotalReal)
+    End Sub
+
+    ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, and reverts.
+    <Fact>
+    Public Sub ZaikoUpdateSubtractsUnreflectedUseAndReverseRestores()
+        Sql("INSERT INTO T配合計算(ロット番号,製品コード,在庫反映) VALUES('L1','P1',0)")
+        Sql("INSERT INTO T配合計算詳細(ロット番号,行番号,材料コード,配合数) VALUES('L1',1,'A1',400.6)")
+        Dim h = NewBlend()
+        h.subZaikoUpdate()
+        Assert.Equal({600, 1000}, {Genryo(h.objGenryoArray, 0).intZaikoWeight, Genryo(h.objGenryoArray, 1).intZaikoWeight})
+        Assert.Equal(400, Genryo(h.objGenryoArray, 0).intUsedWeight)
+        h.subZaikoReverse()
+        Assert.Equal({1000, 1000}, {Genryo(h.objGenryoArray, 0).intZaikoWeight, Genryo(h.objGenryoArray, 1).intZaikoWeight})
+        Assert.Equal(0, Genryo(h.objGenryoArray, 0).intUsedWeight)
+    End Sub
+End Class
