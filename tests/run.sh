@@ -4,7 +4,8 @@ set -eo pipefail
 cd "$(dirname "$0")/.."
 [ -f stubs/winapi/build.sh ] && bash stubs/winapi/build.sh
 dotnet build HaigoCalc.sln -nologo -v q
-export MONO_IOMAP=all LANG=ja_JP.UTF-8
+# stubs/Excel holds the EXCEL.EXE stand-in that Process.Start finds on PATH.
+export MONO_IOMAP=all LANG=ja_JP.UTF-8 PATH="$PWD/stubs/Excel:$PATH"
 out=$(mktemp)
 set +e
 xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \

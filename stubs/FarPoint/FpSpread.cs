@@ -148,8 +148,17 @@ namespace FarPoint.Win.Spread
         public InputMap GetInputMap(InputMapMode mode) => mode == InputMapMode.WhenFocused ? focusedMap : ancestorMap;
 
         // TODO: writes through the Excel stand-in (stubs/Excel) once it exists.
-        public void SaveExcel(string fileName, FarPoint.Excel.ExcelSaveFlags flags) =>
-            throw new NotSupportedException("SaveExcel needs the Excel stand-in (stubs/Excel): " + fileName);
+        // Writes the active sheet's values (under its column header rows when asked) through the Excel stand-in.
+        public void SaveExcel(string fileName, FarPoint.Excel.ExcelSaveFlags flags)
+        {
+            var s = ActiveSheet;
+            int h = (flags & FarPoint.Excel.ExcelSaveFlags.SaveCustomColumnHeaders) != 0 ? s.ColumnHeader.RowCount : 0;
+            var v = new object[h + s.RowCount, s.ColumnCount];
+            for (int r = 0; r < h + s.RowCount; r++)
+                for (int c = 0; c < s.ColumnCount; c++)
+                    v[r, c] = r < h ? s.ColumnHeader.Cells[r, c].Text : s.Cells[r - h, c].Value;
+            global::Excel.Application.SaveValues(fileName, s.SheetName, v);
+        }
 
         // ---- layout ----
         int HeaderHeight(SheetView s) => s.headRows.Sum(r => r.Height);
@@ -477,16 +486,20 @@ namespace FarPoint.Win.Spread
         void Perform(SpreadActions action)
         {
             var s = ActiveSheet; int r = s.ActiveRowIndex, c = s.ActiveColumnIndex;
+            // A span is one cell: moving forward steps past it, moving back lands on its anchor.
+            var cov = Covered(s, false, false);
+            bool Skip(int i, int j) => !s.rows[i].Visible || cov.ContainsKey((i, j));
             switch (action)
             {
                 case SpreadActions.MoveToPreviousRow: do r--; while (r > 0 && !s.rows[r].Visible); break;
-                case SpreadActions.MoveToNextRow: do r++; while (r < s.RowCount - 1 && !s.rows[r].Visible); break;
+                case SpreadActions.MoveToNextRow: do r++; while (r < s.RowCount - 1 && Skip(r, c)); if (r < s.RowCount && Skip(r, c)) r = s.ActiveRowIndex; break;
                 case SpreadActions.MoveToPreviousColumn: c--; break;
-                case SpreadActions.MoveToNextColumn: c++; break;
+                case SpreadActions.MoveToNextColumn: do c++; while (c < s.ColumnCount - 1 && cov.ContainsKey((r, c))); break;
                 case SpreadActions.StartEditing: BeginEdit(null); return;
                 case SpreadActions.ClipboardPasteValues: Paste(s); return;
                 default: return;
             }
+            if (cov.TryGetValue((r, c), out var a)) (r, c) = a;
             if (r >= 0 && r < s.RowCount && c >= 0 && c < s.ColumnCount) s.SetActiveCell(r, c);
         }
 
