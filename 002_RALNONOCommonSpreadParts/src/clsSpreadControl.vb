@@ -646,10 +646,9 @@ Partial Public Class clsSpreadControl
         Dim strCheck As String
 
         ' Returns the index of the first added row whose key duplicates a row above it, or -1.
-        ' Also -1 when bAutoSort is still True, which subMakeSpread leaves only when every column
-        ' is read-only.
+        ' Also -1 when every column is read-only (bReadOnly).
         funcNewKeyCheck = -1
-        If bAutoSort Then
+        If bReadOnly Then
             Exit Function
         End If
         keyStart = -1

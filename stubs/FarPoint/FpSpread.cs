@@ -480,7 +480,7 @@ namespace FarPoint.Win.Spread
             if (e.Handled || s == null || char.IsControl(e.KeyChar) || !CanEdit(s, s.ActiveRowIndex, s.ActiveColumnIndex)) return;
             e.Handled = true;
             if (s.CellTypeAt(s.ActiveRowIndex, s.ActiveColumnIndex) is CheckBoxCellType) { if (e.KeyChar == ' ') Toggle(s, s.ActiveRowIndex, s.ActiveColumnIndex); }
-            else BeginEdit(e.KeyChar.ToString());
+            else if (s.CellTypeAt(s.ActiveRowIndex, s.ActiveColumnIndex).Accepts(e.KeyChar)) BeginEdit(e.KeyChar.ToString());
         }
 
         void Perform(SpreadActions action)
