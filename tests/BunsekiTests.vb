@@ -5,22 +5,14 @@ Imports HaigoCalc
 
 ' 003's analysis screen (frmBunseki) on a new database: components Cu, Sn; lot L1 of product P1 (Sn target 3, 2.5..3.5).
 Public Class BunsekiTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly sys As New clsSystem(False)
+    Inherits SystemTestBase
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        sys.db = NewDb(dir)
-        sys.log = New clsLog(dir, "Bunseki")
+        MyBase.New("Bunseki")
         sys.db.executeSqlCommand("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(1,'Cu'),(2,'Sn')")
         sys.db.executeSqlCommand("INSERT INTO M作業者(作業者名) VALUES('山田')")
         sys.db.executeSqlCommand("INSERT INTO M製品(製品コード,製品名,化学成分2,規格値2最大,規格値2最小) VALUES('P1','青銅',3,3.5,2.5)")
         sys.db.executeSqlCommand("INSERT INTO T配合計算(ロット番号,製品コード,登録日時) VALUES('L1','P1','2026/12/14 9:05:00')")
-    End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
-        sys.db.disConnectDatabase()
-        Directory.Delete(dir, True)
     End Sub
 
     ' Opens the screen for L1 as frmHaigoList does, lets fill set worker and grid, then presses 保存.

@@ -5,22 +5,14 @@ Imports HaigoCalc
 ' materials A1 (Sn 10%, yield 100, 100 yen, stock 1000) and B1 (pure Cu, yield 95, 50 yen, stock 1000);
 ' product P1 (1000 kg, Sn 4..6%) made of A1 and B1.
 Public Class CalcTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly sys As New clsSystem(False)
+    Inherits SystemTestBase
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        sys.db = NewDb(dir)
-        sys.log = New clsLog(dir, "Calc")
+        MyBase.New("Calc")
         Sql("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(1,'Cu'),(2,'Sn')")
         Sql("INSERT INTO M材料(材料コード,材料名,在庫量,歩留,材料単価,化学成分1,化学成分2) VALUES('A1','青銅',1000,100,100,90,10),('B1','銅',1000,95,50,100,0)")
         Sql("INSERT INTO M製品(製品コード,製品名,生産重量,規格値2最小,規格値2最大) VALUES('P1','製品',1000,4,6)")
         Sql("INSERT INTO M配合構成(製品コード,材料コード) VALUES('P1','A1'),('P1','B1')")
-    End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
-        sys.db.disConnectDatabase()
-        Directory.Delete(dir, True)
     End Sub
 
     Private Sub Sql(s As String)

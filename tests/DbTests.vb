@@ -15,6 +15,23 @@ Public Module TestDb
     End Function
 End Module
 
+' A clsSystem on a new database in its own temp folder, logging there under logName, for the tests that drive 003 and 004.
+Public MustInherit Class SystemTestBase
+    Implements IDisposable
+    Protected ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Protected ReadOnly sys As New clsSystem(False)
+
+    Protected Sub New(logName As String)
+        Directory.CreateDirectory(dir)
+        sys.db = NewDb(dir)
+        sys.log = New clsLog(dir, logName)
+    End Sub
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        sys.db.disConnectDatabase()
+        Directory.Delete(dir, True)
+    End Sub
+End Class
+
 ' clsDb as the program calls it, in ja-JP: dates are written as that culture's text ("2026/12/14 9:05:00").
 Public Class DbTests
     Implements IDisposable

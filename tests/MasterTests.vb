@@ -7,26 +7,21 @@ Imports HaigoCalcMente
 ' 004's worker master (frmWorkerMast) on a new database with workers 佐藤 and 山田, opened by 山田 and driven
 ' through its buttons and its grid (typed keys), as the maintenance menu opens it.
 Public Class MasterTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly sys As New clsSystem(False)
+    Inherits SystemTestBase
     Private ReadOnly frm As frmWorkerMast
     Private ReadOnly sheet As SheetView
     Private boxes As Integer
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        sys.db = NewDb(dir)
-        sys.log = New clsLog(dir, "Master")
+        MyBase.New("Master")
         sys.db.executeSqlCommand("INSERT INTO M作業者(作業者名,備考) VALUES('佐藤',''),('山田','')")
         frm = New frmWorkerMast(sys, "山田")
         frm.Show() : Application.DoEvents()
         sheet = DirectCast(frm.Controls.Find("spList", True)(0), FpSpread).ActiveSheet
     End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         frm.Dispose()
-        sys.db.disConnectDatabase()
-        Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     Private Function Rows(sql As String) As String()

@@ -5,21 +5,13 @@ Imports HaigoCalcMente
 
 ' The maintenance part (004) on a new database with two components (Cu, Sn): product composition and product registration.
 Public Class MenteTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly sys As New clsSystem(False)
+    Inherits SystemTestBase
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        sys.db = NewDb(dir)
-        sys.log = New clsLog(dir, "Mente")
+        MyBase.New("Mente")
         sys.db.executeSqlCommand("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(1,'Cu'),(2,'Sn')")
         sys.db.executeSqlCommand("INSERT INTO M配合構成(製品コード,材料コード) VALUES('P1','A1')")
         sys.db.executeSqlCommand("INSERT INTO M製品(製品コード,製品名,生産重量,化学成分1) VALUES('P1','旧',500,10)")
-    End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
-        sys.db.disConnectDatabase()
-        Directory.Delete(dir, True)
     End Sub
 
     ' Each row's fields joined by ",", NULL as "".
