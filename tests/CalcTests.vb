@@ -84,14 +84,18 @@ Public Class CalcTests
         Assert.Equal({167.0, 0.0}, {Genryo(c.objGenryoArray, 0).dblHoseiWeight, Genryo(c.objGenryoArray, 1).dblHoseiWeight})
         Assert.Equal(4.0, c.objSeibunArray.Cast(Of clsHoseiCalc.clsSeibun)()(1).dblValue)
         Assert.Equal(1167.0, c.dblTotalReal)
+        ' frmHoseiCalc.subSave writes strProductCode as T補正計算.製品コード.
+        Assert.Equal("P1", c.strProductCode)
     End Sub
 
-    ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, and reverts.
+    ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, once however often the
+    ' update runs (frmHaigoCalc runs it again for each material added), and reverts.
     <Fact>
     Public Sub ZaikoUpdateSubtractsUnreflectedUseAndReverseRestores()
         Sql("INSERT INTO T配合計算(ロット番号,製品コード,在庫反映) VALUES('L1','P1',0)")
         Sql("INSERT INTO T配合計算詳細(ロット番号,行番号,材料コード,配合数) VALUES('L1',1,'A1',400.6)")
         Dim h = NewBlend()
+        h.subZaikoUpdate()
         h.subZaikoUpdate()
         Assert.Equal({600, 1000}, {Genryo(h.objGenryoArray, 0).intZaikoWeight, Genryo(h.objGenryoArray, 1).intZaikoWeight})
         Assert.Equal(400, Genryo(h.objGenryoArray, 0).intUsedWeight)

@@ -413,9 +413,8 @@ Public Class clsHaigoCalc
                     If objGenryo.strGenryoCode = strGenryoCode Then
                         ' The used weight drops its fraction.
                         objGenryo.intUsedWeight = Int(dblUse)
-                        ' Each call and each matching row subtracts again. subZaikoReverse
-                        ' restores from intZaikoWeightOrg.
-                        objGenryo.intZaikoWeight -= objGenryo.intUsedWeight
+                        ' The original stock less the pending use, however often this runs.
+                        objGenryo.intZaikoWeight = objGenryo.intZaikoWeightOrg - objGenryo.intUsedWeight
                     End If
                 Next
 

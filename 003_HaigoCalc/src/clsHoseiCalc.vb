@@ -122,6 +122,7 @@ Public Class clsHoseiCalc
     End Sub
     Private Sub subHaigoData()
         Dim objHaigoCalc As New clsHaigoCalc(objSystem, objKagakuSeibun, strLotno)
+        Me.strProductCode = objHaigoCalc.strProductCode
         Me.dblHaigoWeight = objHaigoCalc.dblHaigoWeight
         Me.dblHaigoReal = objHaigoCalc.dblRealWeight
         Me.dblHaigoFee = objHaigoCalc.dblGenryoFee

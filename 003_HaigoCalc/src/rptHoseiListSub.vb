@@ -60,15 +60,14 @@ Public Class rptHoseiListSub
         txt = "[" & objGenryo.strGenryoCode & "] " & objGenryo.strGenryoName
         txtGenryoName.Text = txt
 
-        ' The test is on the blend weight, but the corrected weight is what gets printed.
-        If objGenryo.dblHaigoWeight > 0 Then
+        If objGenryo.dblHoseiWeight > 0 Then
             txt = Format(objGenryo.dblHoseiWeight, "#,##0")
         Else
             txt = ""
         End If
         txtHaigoWeight.Text = txt
 
-        If objGenryo.dblRealWeight > 0 Then
+        If objGenryo.dblHoseiReal > 0 Then
             txt = Format(objGenryo.dblHoseiReal, "#,##0")
         Else
             txt = ""
