@@ -7,7 +7,7 @@ mkdir -p "$root/run" && cd "$root/run"
 [ -f HaigoCalc.db ] || sqlite3 HaigoCalc.db < "$bin/Schema.sql"
 # The printer stand-in (a PDF queue) and, on PATH, the EXCEL.EXE stand-in.
 "$root/stubs/Printer/start-printer.sh" || echo "start.sh: no printer (stubs/Printer needs cups and root)" >&2
-# fonts.conf maps the Windows font names to IPA Gothic, whose metrics keep the forms at their designed sizes.
+# fonts.conf maps the Windows font names to Japanese fonts whose metrics keep the forms at their designed sizes.
 export MONO_IOMAP=all LANG=ja_JP.UTF-8 FONTCONFIG_FILE="$root/fonts.conf" PATH="$root/stubs/Excel:$PATH"
 # Mono names other processes after their executable: a copy of the runtime named HaigoCalc lets the program find
 # a copy of itself that is already running, as on Windows.

@@ -100,6 +100,9 @@ Public Class clsForm
         ' Call before the form is first shown. Sizes are measured only on the first Activated
         ' event.
         topForm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
+        ' The minimum that the first Activated sets, set here too: under Mono the window keeps the size it had with
+        ' the fixed border, and so a smaller client area, until a new minimum size makes it take the form's size.
+        topForm.MinimumSize = New System.Drawing.Size(topForm.Width, topForm.Height)
 
         AddHandler topForm.Activated, New System.EventHandler(AddressOf subFormActivated)
         AddHandler topForm.Resize, New System.EventHandler(AddressOf subFormResize)
