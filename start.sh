@@ -12,4 +12,7 @@ export MONO_IOMAP=all LANG=ja_JP.UTF-8 FONTCONFIG_FILE="$root/fonts.conf" PATH="
 # Mono names other processes after their executable: a copy of the runtime named HaigoCalc lets the program find
 # a copy of itself that is already running, as on Windows.
 cp -u "$(readlink -f "$(command -v mono)")" HaigoCalc
+# The printer stand-in's page scale (stubs/Printer/psscale.c), built by start-printer.sh.
+ps=$root/stubs/Printer/bin/libpsscale.so
+[ -f "$ps" ] && export LD_PRELOAD="$ps"
 exec ./HaigoCalc "$bin/HaigoCalc.exe" "$@"
