@@ -89,7 +89,7 @@ Public Class CalcTests
     End Sub
 
     ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, once however often the
-    ' update runs (frmHaigoCalc runs it again for each material added), and reverts.
+    ' update runs (frmHaigoCalc runs it again for each material added), and reverts; the correction's the same.
     <Fact>
     Public Sub ZaikoUpdateSubtractsUnreflectedUseAndReverseRestores()
         Sql("INSERT INTO T配合計算(ロット番号,製品コード,在庫反映) VALUES('L1','P1',0)")
@@ -102,5 +102,10 @@ Public Class CalcTests
         h.subZaikoReverse()
         Assert.Equal({1000, 1000}, {Genryo(h.objGenryoArray, 0).intZaikoWeight, Genryo(h.objGenryoArray, 1).intZaikoWeight})
         Assert.Equal(0, Genryo(h.objGenryoArray, 0).intUsedWeight)
+        ' frmHoseiCalc runs its own update again for each material added.
+        Dim c As New clsHoseiCalc(sys, "L1")
+        c.subZaikoUpdate()
+        c.subZaikoUpdate()
+        Assert.Equal(600, Genryo(c.objGenryoArray, 0).intZaikoWeight)
     End Sub
 End Class

@@ -162,7 +162,7 @@ Public Class clsHoseiCalc
         Me.dblTotalFee = Me.dblHaigoFee + Me.dblHoseiFee
     End Sub
     ''' <summary>
-    ''' Each call subtracts the used weight from the current stock again; subZaikoReverse undoes it.
+    ''' Sets each stock to the original stock less the pending use, however often it runs; subZaikoReverse undoes it.
     ''' </summary>
     Public Sub subZaikoUpdate()
         If Me.objGenryoArray.Count = 0 Then Exit Sub
@@ -180,7 +180,7 @@ Public Class clsHoseiCalc
                 If objGenryo.strGenryoCode = strGenryoCode Then
                     ' Int rounds down: 12.7 becomes 12.
                     objGenryo.intUsedWeight = Int(intHaigoSu)
-                    objGenryo.intZaikoWeight -= objGenryo.intUsedWeight
+                    objGenryo.intZaikoWeight = objGenryo.intZaikoWeightOrg - objGenryo.intUsedWeight
                 End If
             Next
         Next
