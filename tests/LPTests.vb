@@ -40,6 +40,19 @@ Public Class LPTests
         AssertBlend(x, 20, 10, 70)
     End Sub
 
+    ' One instance and one cost array serve again: a maximum (x1 at its cap, then the dearer x2) twice,
+    ' then a minimum on the same instance.
+    <Fact>
+    Public Sub LpCalc_SolvesAgainWithSameInstanceAndCost()
+        Dim lp As New LPCalcCs.LPCalc(), c = Cost(), x(2) As Double
+        Assert.Equal(0, lp.funcLpCalc(1, 3, 3, c, Rows(60), Types(), x))
+        AssertBlend(x, 60, 40, 0)
+        Assert.Equal(0, New LPCalcCs.LPCalc().funcLpCalc(1, 3, 3, c, Rows(60), Types(), x))
+        AssertBlend(x, 60, 40, 0)
+        Assert.Equal(0, lp.funcLpCalc(0, 3, 3, Cost(), Rows(60), Types(), x))
+        AssertBlend(x, 20, 10, 70)
+    End Sub
+
     ' LPCalc reports failure (infeasible or unbounded) as 1, not -1.
     <Fact>
     Public Sub LpCalc_InfeasibleReturnsOne()

@@ -66,6 +66,9 @@ char[] inequality=new char[MMAX+1];   /* [0..m] */
   void prepare() {  
     int i,k;
 
+    for(k=0; k<row.Length; k++) row[k] = 0;
+    for(k=0; k<=n; k++) a[0,k] = 0.0;
+
     n1 = n;
     
     for(i=1; i<=m; i++)         /* > type inequality */
@@ -95,7 +98,7 @@ char[] inequality=new char[MMAX+1];   /* [0..m] */
       }
 
     // The basis starts as the identity: each row's basic variable is its own slack or artificial.
-    for(i=0; i<=m; i++) q[i,i] = 1.0;
+    for(i=0; i<=m; i++) for(k=0; k<=m; k++) q[i,k] = (i == k) ? 1.0 : 0.0;
   }
 
 
@@ -283,7 +286,7 @@ char[] inequality=new char[MMAX+1];   /* [0..m] */
 
 
   {
-  // Maximizing negates the caller's mkeisu in place and then minimizes.
+  // Maximizing negates mkeisu while it is read, restores it, and then minimizes.
   if(flg!=0) {
     for( j=0; j<=col; j++)
       {
@@ -293,6 +296,9 @@ char[] inequality=new char[MMAX+1];   /* [0..m] */
 
 
   readdata(col, row, mkeisu, jkeisu, tkeisu);
+  if(flg!=0) {
+    for( j=0; j<=col; j++) mkeisu[j]*=-1;
+  }
   prepare();
 
   // Phase 1 runs only when some '>' or '=' row added an artificial. A failure returns 1 before
