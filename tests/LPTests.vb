@@ -33,6 +33,22 @@ Public Class LPTests
         AssertBlend(x, 0, 0, 0)
     End Sub
 
+    ' One instance serves a maximum (x1 at its cap, then the dearer x2) and then a minimum; the same
+    ' arrays, with x2 >= 10 written as -x2 <= -10, serve twice.
+    <Fact>
+    Public Sub CalcLP_SolvesAgainWithSameInstanceAndArrays()
+        Dim lp As New CalcLPCs.CalcLP(), x(2) As Double, r = Rows(60), t = Types()
+        Assert.Equal(0, lp.funcCalcLP(1, 3, 3, Cost(), Rows(60), Types(), x))
+        AssertBlend(x, 60, 40, 0)
+        Assert.Equal(0, lp.funcCalcLP(0, 3, 3, Cost(), Rows(60), Types(), x))
+        AssertBlend(x, 20, 10, 70)
+        r(2, 0) = -10 : r(2, 2) = -1 : t(2) = "<"c
+        For i = 1 To 2
+            Assert.Equal(0, New CalcLPCs.CalcLP().funcCalcLP(0, 3, 3, Cost(), r, t, x))
+            AssertBlend(x, 20, 10, 70)
+        Next
+    End Sub
+
     <Fact>
     Public Sub LpCalc_FindsCheapestBlend()
         Dim x(2) As Double

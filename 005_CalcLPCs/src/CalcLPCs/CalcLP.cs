@@ -51,11 +51,10 @@ namespace CalcLPCs
       flgMax = _flgMax ;
       pcol = col;
       prow = row;
-      // The arrays are kept by reference, so the sign flips in subInitSimplex change the caller's
-      // tkeisu.
+      // The arrays are kept by reference; tkeisu is copied, as subInitSimplex flips its signs.
       mkeisu = _mkeisu;
       jkeisu = _jkeisu;
-      tkeisu = _tkeisu;
+      tkeisu = (char[])_tkeisu.Clone();
 
   }
 
@@ -183,6 +182,7 @@ void subInitSimplex(int flg)
 {
     int i,j;
 
+    Array.Clear(tSimplex, 0, tSimplex.Length);
     nRows=prow+1;
     nBRows=nRows;
 
