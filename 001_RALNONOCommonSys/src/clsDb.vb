@@ -63,6 +63,7 @@ Public Class clsDb
             connectDatabase = True
         Catch ex As Exception
             log.ErrorOut("connectDatabase", ex.Message)
+            sConn = Nothing
         End Try
 
     End Function
@@ -79,8 +80,8 @@ Public Class clsDb
         Try
             If sConn.State = ConnectionState.Open Then
                 sConn.Close()
-                sConn = Nothing
             End If
+            sConn = Nothing
 
             disConnectDatabase = True
         Catch ex As Exception
