@@ -61,6 +61,7 @@ Partial Public Class clsSpreadControl
         RemoveHandler ocxFpSpread.CellClick, AddressOf subCellClick
         RemoveHandler ocxFpSpread.CellDoubleClick, AddressOf subCellDoubleClick
         RemoveHandler ocxFpSpread.EditModeOn, AddressOf subSpreadEditOn
+        RemoveHandler ocxFpSpread.AutoSortingColumn, AddressOf subSortColumn
 
         GC.SuppressFinalize(Me)
     End Sub
@@ -420,6 +421,7 @@ Partial Public Class clsSpreadControl
         ' Width of len "S" characters in the grid font, in whole pixels. E.g. len 10 measures
         ' "SSSSSSSSSS".
         w = gs.MeasureString(StrDup(len, "S"), ocxFpSpread.Font).Width
+        gs.Dispose()
         Return w
     End Function
     '列スタイル作成
@@ -628,8 +630,8 @@ Partial Public Class clsSpreadControl
     End Sub
     '行クリア　addRowで先に行数をセットすること
     Public Sub subClearRowData(ByVal row As Integer)
-        ' Clears data only, for two rows from row across all defined columns; styles stay.
-        ocxSpread.ClearRange(row, 0, 2, intMaxCol, True)
+        ' Clears data only, for the given row across all defined columns; styles stay.
+        ocxSpread.ClearRange(row, 0, 1, intMaxCol, True)
     End Sub
 
 
@@ -899,7 +901,7 @@ Partial Public Class clsSpreadControl
         Dim prm() As String
 
         aryData = ocxSpread.GetArray(row, 0, 1, intMaxCol)
-        ReDim prm(intMaxCol)
+        ReDim prm(intMaxCol - 1)
         ' Blank cells come back as "".
         For ii = 0 To intMaxCol - 1
             If Not IsNothing(aryData(0, ii)) Then
@@ -1200,14 +1202,14 @@ Partial Public Class clsSpreadControl
                         fmt = "@"
                         aryRet.Add(fmt)
                     Case 0
-                        ' With separator and 2 decimals this gives "#,##0.99", and without
-                        ' separator "##0.99".
+                        ' With separator and 2 decimals this gives "#,##0.00", and without
+                        ' separator "##0.00".
                         ws = "#,##0"
                         If objCol.colSeparator = False Then
                             ws = "##0"
                         End If
                         If objCol.colDecPoint > 0 Then
-                            ws = ws & "." & StrDup(objCol.colDecPoint, "9")
+                            ws = ws & "." & StrDup(objCol.colDecPoint, "0")
                         End If
 
                         aryRet.Add(ws)
