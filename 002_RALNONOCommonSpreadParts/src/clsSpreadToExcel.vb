@@ -457,7 +457,7 @@ Public Class clsSpreadToExcel
             colcnt = 1
             objSheet.Rows(hrow).RowHeight = funcExcelHeight(ActSheet.ColumnHeader.Rows(intRowIdx).Height)
 
-            For intColIdx = 0 To ExColumns - 1
+            For intColIdx = 0 To ActSheet.ColumnHeader.Columns.Count - 1
                 If ActSheet.GetColumnWidth(intColIdx) > 0 Then
                     colcnt = colcnt + 1
                     Try
@@ -547,12 +547,15 @@ Public Class clsSpreadToExcel
         End With
 
 
-        For intColIdx = 0 To ExColumns - 1
+        For intColIdx = 0 To sp.ocxFpSpread.ActiveSheet.ColumnHeader.Columns.Count - 1
+            ' Hidden columns are not exported, so colcnt counts the visible ones.
+            If sp.ocxFpSpread.ActiveSheet.GetColumnWidth(intColIdx) <= 0 Then Continue For
+            colcnt = colcnt + 1
             info = sp.ocxFpSpread.ActiveSheet.Models.Style.GetDirectInfo(-1, intColIdx, Nothing)
             ' データ部 
             With objSheet
-                With .Range(.Cells(hrowB, intColIdx + 2), _
-                    .Cells(hrowB + sp.ocxFpSpread.ActiveSheet.RowCount - 1, intColIdx + 2))
+                With .Range(.Cells(hrowB, colcnt + 1), _
+                    .Cells(hrowB + sp.ocxFpSpread.ActiveSheet.RowCount - 1, colcnt + 1))
 
                     .Interior.Color = funcExcelColor(info.BackColor)
 
@@ -581,6 +584,10 @@ Public Class clsSpreadToExcel
 
         ' 数値書式をとる
         Dim Lc As ArrayList = sp.funcGetExcelFormat()
+        ' The formats of hidden columns are dropped, so Lc lines up with the exported columns.
+        For intColIdx = La.ColumnHeader.Columns.Count - 1 To 0 Step -1
+            If La.GetColumnWidth(intColIdx) <= 0 Then Lc.RemoveAt(intColIdx)
+        Next
         ' 新シートに書き込む データ
 
         Dim Le(La.RowCount - 1, ExColumns - 1)
@@ -589,10 +596,14 @@ Public Class clsSpreadToExcel
         Dim s As Integer
 
         For s = 0 To La.RowCount - 1
-            For t = 0 To ExColumns - 1
-                ' Same apostrophe prefix as the headers, so the data stays text. The whole block
-                ' is then written with one Range.Value call instead of one COM call per cell.
-                Le(s, t) = "'" & La.Cells(s, t).Text
+            t = 0
+            For intColIdx = 0 To La.ColumnHeader.Columns.Count - 1
+                If La.GetColumnWidth(intColIdx) > 0 Then
+                    ' Same apostrophe prefix as the headers, so the data stays text. The whole block
+                    ' is then written with one Range.Value call instead of one COM call per cell.
+                    Le(s, t) = "'" & La.Cells(s, intColIdx).Text
+                    t = t + 1
+                End If
             Next
         Next
 
