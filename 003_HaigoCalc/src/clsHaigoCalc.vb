@@ -300,9 +300,9 @@ Public Class clsHaigoCalc
             '小数四捨五入
             a1 = Int(mX1(i) + 0.5)
 
-            ' Materials that round to 0 keep whatever weight and fee they had before.
+            ' Materials that round to 0 have their weight and fee cleared.
+            Dim obj As clsGenryo = objGenryoArray(i)
             If a1 > 0 Then
-                Dim obj As clsGenryo = objGenryoArray(i)
                 '実配合重量
                 Dim b1 As Double
                 ' Real weight is the rounded weight × yield, rounded. For example, 200 at 95 gives
@@ -312,6 +312,10 @@ Public Class clsHaigoCalc
                 obj.dblHaigoWeight = a1
                 obj.dblRealWeight = b1
                 obj.dblFee = a1 * obj.dblTanka
+            Else
+                obj.dblHaigoWeight = 0
+                obj.dblRealWeight = 0
+                obj.dblFee = 0
 
             End If
         Next
