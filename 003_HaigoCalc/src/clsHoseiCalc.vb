@@ -93,7 +93,7 @@ Public Class clsHoseiCalc
         Dim dbl As Double
         ' Component columns are numbered from 1 (化学成分1, 化学成分2, ...).
         For intSeq As Integer = 1 To objKagakuSeibun.len
-            str化学記号 = objKagakuSeibun.getName(intSeq)
+            str化学記号 = objKagakuSeibun.getName(intSeq - 1)
             dbl = objDb.Nz(objRow("化学成分" & CStr(intSeq)), 0)
             ' Rounds to two decimals through the string form, which Option Strict Off converts
             ' back: 1.236 becomes 1.24.
