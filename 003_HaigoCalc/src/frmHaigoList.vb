@@ -502,9 +502,13 @@ Public Class frmHaigoList
     '   　　　：
     '=========================================================================
     Private Sub subDetailForm(ByVal strLot As String)
-        ' This runs for cmdNew as well, so the position is saved even when the list has no rows.
-        intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
-        intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        ' This runs for cmdNew as well, so with no active cell the row is marked -1 and not restored.
+        If spList.ActiveSheet.ActiveCell Is Nothing Then
+            intActiveRow = -1
+        Else
+            intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
+            intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        End If
 
         ' This local objForm hides the form-level field inside this method. The same applies in
         ' cmdZaiko_Click and cmdMente_Click.
@@ -545,8 +549,12 @@ Public Class frmHaigoList
     '=========================================================================
     Private Sub cmdMente_Click(sender As System.Object, e As System.EventArgs) Handles cmdMente.Click
         ' cmdMente has no RowCount check, because the maintenance menu does not take a lot.
-        intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
-        intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        If spList.ActiveSheet.ActiveCell Is Nothing Then
+            intActiveRow = -1
+        Else
+            intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
+            intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        End If
 
         Dim objForm As HaigoCalcMente.frmMenu = New HaigoCalcMente.frmMenu(objSystem)
         AddHandler objForm.Closed, AddressOf subFormClosed
