@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports RALNONO.Common.Sys
 Imports HaigoCalc
 
@@ -86,6 +87,24 @@ Public Class CalcTests
         Assert.Equal(1167.0, c.dblTotalReal)
         ' frmHoseiCalc.subSave writes strProductCode as T補正計算.製品コード.
         Assert.Equal("P1", c.strProductCode)
+    End Sub
+
+    ' On the correction screen of lot L1 the worker and memo typed before 計算 stay for saving (the screen
+    ' shows eight components).
+    <Fact>
+    Public Sub HoseiScreenKeepsTypedWorkerAndMemoThroughCalculation()
+        Sql("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(3,'Zn'),(4,'Pb'),(5,'Ni'),(6,'Fe'),(7,'P'),(8,'Al')")
+        Sql("UPDATE M製品 SET 化学成分2=4")
+        Sql("INSERT INTO T配合計算(ロット番号,製品コード,配合重量,実配合重量,原料費,計算日時,配合者) VALUES('L1','P1',1032,1000,71600,'2026/12/14 9:05:00','山田')")
+        Sql("INSERT INTO T配合計算詳細(ロット番号,行番号,材料コード,配合数,実際数,単価,歩留,化学成分1,化学成分2) VALUES('L1',1,'A1',400,400,100,100,90,10),('L1',2,'B1',632,600,50,95,100,0)")
+        Sql("INSERT INTO Tロット分析結果(ロット番号,配合者,化学成分1,化学成分2) VALUES('L1','山田',97,3)")
+        Dim frm As New frmHoseiCalc(sys, "L1")
+        frm.Show() : Application.DoEvents()
+        Dim box = Function(name As String) frm.Controls.Find(name, True)(0)
+        box("txtWorker").Text = "佐藤" : box("txtMemo").Text = "Sn不足"
+        DirectCast(box("cmdCalc"), Button).PerformClick()
+        Assert.Equal({"167", "佐藤", "Sn不足"}, {box("txtHoseiWeight").Text, box("txtWorker").Text, box("txtMemo").Text})
+        frm.Dispose()
     End Sub
 
     ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, once however often the

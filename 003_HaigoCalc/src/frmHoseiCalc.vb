@@ -449,9 +449,11 @@ Public Class frmHoseiCalc
         txtSumJituWeight.Text = objHoseiCalc.dblTotalReal.ToString("#,0")
         txtSumHiyou.Text = "\" & objHoseiCalc.dblTotalFee.ToString("#,0")
 
-        txtLotno.Text = objHoseiCalc.strLotno
-        txtWorker.Text = objHoseiCalc.strWorker
-        txtMemo.Text = objHoseiCalc.strMemo
+        If flgInit Then
+            txtLotno.Text = objHoseiCalc.strLotno
+            txtWorker.Text = objHoseiCalc.strWorker
+            txtMemo.Text = objHoseiCalc.strMemo
+        End If
 
     End Sub
 
@@ -886,6 +888,7 @@ Public Class frmHoseiCalc
             Return False
         End If
 
+        If Len(strParamLot) = 0 Then objHoseiCalc.strLotno = Trim(txtLotno.Text)
         objHoseiCalc.strHoseiDate = txtHoseiDate.Text
         If txtHoseiWeight.TextLength > 0 Then
             objHoseiCalc.dblHoseiWeight = CDbl(txtHoseiWeight.Text)
