@@ -126,6 +126,7 @@ Public Class clsGenryoKousei
         Next
 
         ' Update フラグを降ろす
+        arrayGenryoUpdate.Clear()
         flgDarty = False
         Exit Sub
     End Sub
