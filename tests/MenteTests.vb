@@ -38,6 +38,19 @@ Public Class MenteTests
         Assert.Equal({"M配合構成,1,2,山田,P1:A2", "M配合構成,2,3,山田,P1:A1"}, Rows("SELECT テーブル名,処理連番,更新内容,担当者,備考 FROM Tマスタ更新ログ ORDER BY 処理連番"))
     End Sub
 
+    ' A composition code no longer in M材料 (A0, first in code order) is passed over: the screen still lists A1.
+    <Fact>
+    Public Sub KouseiScreenListsMaterialsAfterAnUnknownCode()
+        sys.db.executeSqlCommand("INSERT INTO M材料(材料コード,材料名) VALUES('A1','青銅')")
+        sys.db.executeSqlCommand("INSERT INTO M配合構成(製品コード,材料コード) VALUES('P1','A0')")
+        Dim frm As New frmSeihinKouseiMast(sys, "山田", "P1")
+        frm.Show() : Application.DoEvents()
+        Dim list = DirectCast(frm.Controls.Find("spList", True)(0), FpSpread).ActiveSheet
+        Assert.Equal({"A1", "青銅"}, {list.Cells(0, 0).Text, list.Cells(0, 1).Text})
+        Assert.Equal(1, list.RowCount)
+        DirectCast(frm.Controls.Find("cmdClose", True)(0), Button).PerformClick()
+    End Sub
+
     ' Opens the registration screen, lets fill set its cells, then presses 保存.
     Private Sub Regist(code As String, fill As Action(Of SheetView, SheetView))
         Dim frm As New frmSeihinMastRegist(sys, "山田", code)

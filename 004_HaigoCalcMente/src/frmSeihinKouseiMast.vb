@@ -131,6 +131,7 @@ Public Class frmSeihinKouseiMast
             .subSetSpread(Me)
 
         End With
+        objFont.Dispose()
     End Sub
 
     Private Sub subInitSpList()
@@ -171,6 +172,7 @@ Public Class frmSeihinKouseiMast
             .subSetSpread(Me)
 
         End With
+        objFont.Dispose()
     End Sub
 
     Private Sub subSpSeihinData()
@@ -227,15 +229,15 @@ Public Class frmSeihinKouseiMast
 
             Dim objTbl As DataTable
             objTbl = objDb.getRecordset(strSQL)
-            ' A failed query or an unknown material code stops filling the list, so materials
-            ' after it are not written.
+            ' A failed query or an unknown material code is skipped, so materials
+            ' after it are still written.
             If objTbl Is Nothing Then
-                Exit Sub
+                Continue For
             End If
 
             If objTbl.Rows.Count = 0 Then
                 'データなし
-                Exit Sub
+                Continue For
             End If
 
             Dim intWk As Integer
@@ -259,6 +261,7 @@ Public Class frmSeihinKouseiMast
             objSpList.subSetRowData(intCnt, strWk)
             intCnt = intCnt + 1
         Next
+        objSpList.subSetRows(intCnt)
 
     End Sub
 
@@ -273,6 +276,7 @@ Public Class frmSeihinKouseiMast
         ' subReDisplayList.
         AddHandler objWnd.Closed, AddressOf subFormClosed
         objWnd.ShowDialog()
+        objWnd.Dispose()
 
     End Sub
 
