@@ -197,8 +197,12 @@ Public Class frmSeihinMast
 
         ' Remember the active cell so subFormClosed can restore the selection after the list is
         ' reloaded.
-        intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
-        intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        If (spList.ActiveSheet.ActiveCell Is Nothing) Then
+            intActiveRow = -1
+        Else
+            intActiveRow = spList.ActiveSheet.ActiveCell.Row.Index
+            intActiveCol = spList.ActiveSheet.ActiveCell.Column.Index
+        End If
 
         Dim frm As New frmSeihinMastRegist(objSystem, strWorker, "")
         ' This form stays hidden until the child form closes. The handler then shows it again and
@@ -258,7 +262,7 @@ Public Class frmSeihinMast
         Me.Hide()
     End Sub
     Private Sub cmdKousei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKousei.Click
-        objLog.logControl(cmdUpdate, "原料構成")
+        objLog.logControl(cmdKousei, "原料構成")
 
         If (spList.ActiveSheet.RowCount = 0) Then
             Exit Sub
