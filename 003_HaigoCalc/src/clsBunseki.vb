@@ -65,7 +65,7 @@ Public Class clsBunseki
         strCreate = objDb.Nz(row("登録日時"), "")
 
         For i As Integer = 1 To objKagakuSeibun.len
-            Dim strName As String = objKagakuSeibun.getName(i)
+            Dim strName As String = objKagakuSeibun.getName(i - 1)
             Dim dblValue As Double = objDb.Nz(row("化学成分" & i), 0)
             ' Assigning the formatted string back to a Double rounds to two decimals, e.g. 3.14159
             ' becomes 3.14.

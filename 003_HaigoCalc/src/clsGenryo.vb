@@ -144,10 +144,10 @@ Public Class clsGenryo
             intUse = 1
         End If
 
-        ' Component indexes start at 1, and column 化学成分i pairs with master name i, so each
-        ' material's list lines up by position with the master.
+        ' Columns 化学成分i are numbered from 1 and master names from 0, so column i pairs with name
+        ' i - 1 and each material's list lines up by position with the master.
         For i As Integer = 1 To objKagakuSeibun.len
-            Dim strName As String = objKagakuSeibun.getName(i)
+            Dim strName As String = objKagakuSeibun.getName(i - 1)
             Dim dblValue As Double = objDb.Nz(row("化学成分" & i), 0)
             ' Rounds to two decimals, e.g. 0.4567 becomes 0.46.
             dblValue = dblValue.ToString("0.00")
@@ -191,7 +191,7 @@ Public Class clsGenryo
         dblBudomari = dblBudomari.ToString("0.0")
 
         For i As Integer = 1 To objKagakuSeibun.len
-            Dim strName As String = objKagakuSeibun.getName(i)
+            Dim strName As String = objKagakuSeibun.getName(i - 1)
             Dim dblValue As Double = objDb.Nz(row("化学成分" & i), 0)
             dblValue = dblValue.ToString("0.00")
 

@@ -66,7 +66,7 @@ Public Class clsHaigoCalc
             intZaiko = .Nz(objRow("在庫更新済"), 0)
 
             For i = 1 To objKagakuSeibun.len
-                Dim strName As String = objKagakuSeibun.getName(i)
+                Dim strName As String = objKagakuSeibun.getName(i - 1)
                 Dim dblValue As Double = .Nz(objRow("化学成分" & i), 0)
                 ' The string round trip rounds the value to two decimals.
                 dblValue = dblValue.ToString("0.00")
