@@ -460,8 +460,9 @@ Public Class frmHaigoCalc
             txtHaigoDate.Text = ""
         End If
 
-        ' For a new batch the lot, worker and memo the user typed are not overwritten.
-        If intNewHaigo <> 0 Then
+        ' For a new batch, and for a saved one once loaded, the lot, worker and memo the user typed
+        ' are not overwritten.
+        If intNewHaigo <> 0 Or flgInit = False Then
             '新規の時は変更するとまずいのでOutとする
             Return
         End If
