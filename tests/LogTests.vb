@@ -44,4 +44,22 @@ Public Class LogTests
         Assert.EndsWith("today", File.ReadAllText(cur).Trim())
         Assert.DoesNotContain("old", File.ReadAllText(cur))
     End Sub
+
+    ' The program's three-argument logger keeps its own count at start-up (2: App1 to App2, no App3), and a day
+    ' change with the current log gone writes a fresh one instead of failing on each later line.
+    <Fact>
+    Public Sub NewDayKeepsRequestedCountAndSurvivesMissingLog()
+        Dim cur = dir & "\App.Log"
+        For Each f In {"App", "App1", "App2"}
+            File.WriteAllText(dir & "\" & f & ".Log", f & vbCrLf)
+        Next
+        File.SetLastWriteTime(cur, Now.AddDays(-1))
+        Dim log As New clsLog(2, dir, "App")
+        Assert.Equal({"App", "App1"}, {File.ReadAllText(dir & "\App1.Log").Trim(), File.ReadAllText(dir & "\App2.Log").Trim()})
+        Assert.False(File.Exists(dir & "\App3.Log"))
+        GetType(clsLog).GetField("dtLast", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(log, Now.AddDays(-1))
+        log.LogOut("today")
+        log.LogOut("later")
+        Assert.Equal(2, File.ReadAllLines(cur).Length)
+    End Sub
 End Class

@@ -24,11 +24,11 @@ Public Class clsLog
         Call MyClass.New("", "")
     End Sub
     Public Sub New(ByVal intMaxLogFiles As Integer, ByVal strFolderName As String, ByVal strFileName As String)
-        Call MyClass.New(strFolderName, strFileName)
-        intMaxLogs = intMaxLogFiles
+        Call MyClass.New(strFolderName, strFileName, intMaxLogFiles)
     End Sub
 
-    Sub New(ByVal strFolderName As String, ByVal strFileName As String)
+    Sub New(ByVal strFolderName As String, ByVal strFileName As String, Optional ByVal intMaxLogFiles As Integer = 10)
+        intMaxLogs = intMaxLogFiles
 
         ' An empty string selects My Documents; Nothing would throw here.
         If strFolderName.Length = 0 Then
@@ -194,7 +194,9 @@ Public Class clsLog
         strWrite = strPrefix & strMessage & strPostfix
         If Not funcCheckLogDate() Then
             ' Runs outside any Try, so a failed rename reaches the caller of LogOut.
-            subChangeLogFile()
+            If Dir(strLogFile) <> "" Then
+                subChangeLogFile()
+            End If
             ' dtLast advances only here, so later calls on the same day skip rotation.
             dtLast = Now
         End If
