@@ -107,6 +107,27 @@ Public Class CalcTests
         frm.Dispose()
     End Sub
 
+    ' Picking the product of a new blend lists its materials and leaves the stock state alone: 在庫更新 is
+    ' still the user's to press.
+    <Fact>
+    Public Sub ProductPickLeavesStockState()
+        Sql("INSERT INTO M化学成分(化学成分コード,化学成分記号) VALUES(3,'Zn'),(4,'Pb'),(5,'Ni'),(6,'Fe'),(7,'P'),(8,'Al')")
+        Dim frm As New frmHaigoCalc(sys, "")
+        frm.Show() : Application.DoEvents()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmSeihinList)().ToArray()
+                                   DirectCast(f.Controls.Find("cmdSelect", True)(0), Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        DirectCast(frm.Controls.Find("cmdSeihin", True)(0), Button).PerformClick()
+        t.Stop()
+        Dim box = Function(name As String) frm.Controls.Find(name, True)(0).Text
+        Assert.Equal({"[P1] 製品", "在庫更新"}, {box("txtProductName"), box("cmdZaiko")})
+        frm.Dispose()
+    End Sub
+
     ' Saved lot L1 used 400.6 kg of A1 not yet in stock: the stock shown drops by 400, once however often the
     ' update runs (frmHaigoCalc runs it again for each material added), and reverts; the correction's the same.
     <Fact>

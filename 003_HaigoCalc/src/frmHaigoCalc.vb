@@ -440,9 +440,11 @@ Public Class frmHaigoCalc
 
         Else
             subDispProduct(objSeihinForm.strSelectSeihinCode)
-            ' This toggles the stock state exactly like pressing cmdZaiko, now for the new
-            ' product's materials.
-            subZaikoUpdate()
+            ' The stock state stays as it is; once updated, the new product's materials are updated too.
+            If objHaigoCalc.intZaiko <> 0 Then
+                objHaigoCalc.subZaikoUpdate()
+                subDispGenryoList()
+            End If
             flgDarty = True
         End If
     End Sub
